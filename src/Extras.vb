@@ -10,14 +10,14 @@ Public Class Extras
     Public runmedia As Boolean
     Dim saveFlag As Boolean = False
 
-    Private Sub SliderSpeech_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SliderSpeech_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SliderSpeech.Scroll
         saveFlag = True
 
         Form1.tts.Rate = SliderSpeech.Value
         LabelRatePos.Text = Str(SliderSpeech.Value)
     End Sub
 
-    Private Sub SliderVolume_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SliderVolume_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SliderVolume.Scroll
         saveFlag = True
         Form1.tts.Volume = SliderVolume.Value
         LabelVolumePos.Text = Str(SliderVolume.Value)
@@ -31,7 +31,7 @@ Public Class Extras
 
     End Sub
 
-    Sub ComboBoxVoices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Sub ComboBoxVoices_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxVoices.SelectedIndexChanged
 
         ' Selected new item on voices' combo box.
         ' Set the SAPI voice.
@@ -59,7 +59,7 @@ Public Class Extras
 
     End Sub
 
-    Private Sub SpeakBn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SpeakBn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeakBn.Click
 
         Dim str As String = ComboBoxVoices.Text.Replace("Microsoft", "")
         Form1.tts.Speak("Walcome Fellow Home Automators to the X 10 wav player interface! This is what" & str & "  sounds like!", SpeechVoiceSpeakFlags.SVSFDefault)
