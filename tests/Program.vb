@@ -4,6 +4,7 @@
 Friend Module Program
     ' What the speech and player stand-ins write while the program runs in this process.
     Public ReadOnly Spoken As New StringWriter
+    Private _main As Form1
 
     ' Starts the program through My.Application and hands back its main window once shown.
     Function Start() As Form1
@@ -20,30 +21,33 @@ Friend Module Program
         ui.IsBackground = True
         ui.Start()
         Assert.True(shown.WaitOne(20000), "the main window did not show")
+        _main = main
         Return main
     End Function
 
-    ' Runs an action on the window's thread.
-    Sub OnUi(form As Form, action As Action)
-        form.Invoke(action)
+    ' Runs an action on the program's thread.
+    Sub OnUi(action As Action)
+        _main.Invoke(action)
     End Sub
 
-    ' Waits until the condition, read on the window's thread, holds.
-    Sub WaitFor(form As Form, condition As Func(Of Boolean))
+    ' Waits until the condition, read on the program's thread, holds.
+    Sub WaitFor(condition As Func(Of Boolean))
         Dim until As DateTime = DateTime.Now.AddSeconds(20)
-        While Not CBool(form.Invoke(condition))
+        While Not CBool(_main.Invoke(condition))
             Assert.True(DateTime.Now < until, "timed out: " & Spoken.ToString())
             Thread.Sleep(50)
         End While
     End Sub
 
-    ' Closes every window the program opened, the main window last, which ends the program.
-    Sub Quit(main As Form1)
-        OnUi(main, Sub()
-                       For Each opened As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
-                           opened.Close()
-                       Next
-                   End Sub)
+    ' Closes every window the program last started opened, the main window last, which ends it.
+    Sub Quit()
+        If _main Is Nothing Then Return
+        OnUi(Sub()
+                 For Each opened As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+                     opened.Close()
+                 Next
+             End Sub)
+        _main = Nothing
     End Sub
 
     ' The window of the given kind that the program opened last.
