@@ -159,8 +159,10 @@ Namespace SpeechLib
                     Console.WriteLine(_current.Line)
                     Console.Out.Flush()
                     Dim ends As DateTime = DateTime.Now.AddMilliseconds(_current.Milliseconds)
-                    While Not _interrupted AndAlso DateTime.Now < ends
-                        Monitor.Wait(_lock, ends - DateTime.Now)
+                    Dim remaining As TimeSpan = ends - DateTime.Now
+                    While Not _interrupted AndAlso remaining > TimeSpan.Zero
+                        Monitor.Wait(_lock, remaining)
+                        remaining = ends - DateTime.Now
                     End While
                     Dim ended As Phrase = _current
                     _current = Nothing
