@@ -82,8 +82,12 @@ Public Class MainWindowTests
                          Dim ext As Extras = Program.Opened(Of Extras)()
                          ext.ComboBoxVoices.SelectedIndex = 1
                          Assert.Equal("Stand-in Ben", main.tts.Voice.GetDescription())
+                         ' One turn of the mouse wheel over each slider, as a user moves them.
+                         Dim wheel As Reflection.MethodInfo = GetType(TrackBar).GetMethod("OnMouseWheel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                         wheel.Invoke(ext.SliderSpeech, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+                         wheel.Invoke(ext.SliderVolume, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
                          ext.SpeakBn.PerformClick()
-                         Assert.Contains("[Stand-in Ben, rate 0, volume 100] Walcome", Program.Spoken.ToString())
+                         Assert.Contains("[Stand-in Ben, rate -1, volume 94] Walcome", Program.Spoken.ToString())
                      End Sub)
     End Sub
 
