@@ -67,12 +67,11 @@ Public Class Extras
     Public Sub loadinfo()
         Try
 
-            Dim reader As TextReader
             Dim z As XmlSerializer = New XmlSerializer(GetType(PlayerClass))
-            reader = New StreamReader(Windows.Forms.Application.StartupPath & "\MySettings.xml")
+            Using reader As TextReader = New StreamReader(Windows.Forms.Application.StartupPath & "\MySettings.xml")
 
-            _MySettings = CType(z.Deserialize(reader), PlayerClass)
-            reader.Close()
+                _MySettings = CType(z.Deserialize(reader), PlayerClass)
+            End Using
         Catch ex As Exception
             ' If the file is missing or unreadable, the controls keep their designer defaults
             ' (volume 99, rate 0).

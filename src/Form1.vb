@@ -67,9 +67,9 @@ Public Class Form1
                 ' command-line use always needs both arguments.
                 CBrepeater.Text = My.Application.CommandLineArgs.Item(1)
                 IsUsingCommandLine = True
-                ' The extension test is case-sensitive; any other first argument is spoken as
-                ' text, and the sound name is taken relative to the Sounds folder.
-                If arg1.EndsWith(".wav") Or arg1.EndsWith(".mp3") Then PlayRb.Checked = True : Tbox.Text = Nothing : DBSounds.Text = arg1 Else Tbox.Text = arg1 : TtsRb.Checked = True
+                ' Any other first argument is spoken as text, and the sound name is taken relative
+                ' to the Sounds folder.
+                If arg1.ToLower.EndsWith(".wav") Or arg1.ToLower.EndsWith(".mp3") Then PlayRb.Checked = True : Tbox.Text = Nothing : DBSounds.Text = arg1 Else Tbox.Text = arg1 : TtsRb.Checked = True
                 Application.DoEvents()
                 initalizecommandline()
             Catch ex As Exception
@@ -105,7 +105,7 @@ Public Class Form1
         End If
         ' value starts at -1 and each pass queues one asynchronous Speak, so a repeat of 2 speaks
         ' three times (-1, 0, 1), matching playCount in the sound-file branch.
-        While value <> CBrepeater.Text
+        While CInt(value) < CInt(CBrepeater.Text)
             If TtsRb.Checked = True Then
                 tts.Speak(Tbox.Text, SpeechVoiceSpeakFlags.SVSFlagsAsync)
                 value += 1
@@ -123,10 +123,10 @@ Public Class Form1
     Public Sub initalizecommandline()
 
         If IsUsingCommandLine = True Then
-            ' Every process named cmd is asked to close, not only the one that started this
-            ' program.
+            ' Only the cmd window that started this program is asked to close.
+            Dim parentId As Long = New PerformanceCounter("Process", "Creating Process ID", Process.GetCurrentProcess.ProcessName).RawValue
             For Each prs As Process In Process.GetProcessesByName("cmd") 'close the commandline window or terminal window if opened
-                prs.CloseMainWindow() 'stop the executable file
+                If prs.Id = parentId Then prs.CloseMainWindow() 'stop the executable file
             Next prs
         End If
         Me.WindowState = FormWindowState.Minimized
@@ -181,11 +181,10 @@ Public Class Form1
     ''' </summary>
     Public Sub Loadinfo()
         Try
-            Dim _reader As TextReader
             Dim _xmlSerialization As New XmlSerializer(GetType(PlayerClass))
-            _reader = New StreamReader(Application.StartupPath & "\MySettings.xml")
-            _MySettings = DirectCast(_xmlSerialization.Deserialize(_reader), PlayerClass)
-            _reader.Close()
+            Using _reader As TextReader = New StreamReader(Application.StartupPath & "\MySettings.xml")
+                _MySettings = DirectCast(_xmlSerialization.Deserialize(_reader), PlayerClass)
+            End Using
         Catch ex As Exception
             Exit Sub
         End Try
@@ -213,7 +212,7 @@ Public Class Form1
 
             ' Only .mp3 goes through Windows Media Player; everything else goes to Audio.Play,
             ' which handles wave files and throws for a missing file.
-            If DBSounds.Text.EndsWith(".mp3") Then
+            If DBSounds.Text.ToLower.EndsWith(".mp3") Then
                 tts.Speak("playing M Pee 3", SpeechVoiceSpeakFlags.SVSFlagsAsync)
                 WMPlayer.URL = My.Application.Info.DirectoryPath & "\Sounds\" & DBSounds.Text
             Else

@@ -19,6 +19,18 @@ Public Class CommandLineTests
     End Sub
 
     <Fact>
+    Public Sub ARunLeavesOpenACmdWindowThatDidNotStartIt()
+        Dim cmd As String = Path.Combine(Path.GetTempPath(), "cmd")
+        File.Copy("/bin/sleep", cmd, True)
+        Using other As Process = Process.Start(New ProcessStartInfo(cmd, "30") With {.UseShellExecute = False})
+            Run("""Garage open"" 0")
+            Assert.False(other.HasExited, "a cmd that did not start the program was closed")
+            other.Kill()
+        End Using
+        File.Delete(cmd)
+    End Sub
+
+    <Fact>
     Public Sub SoundFileWithRepeatOneIsPlayedTwiceAndTheProgramEnds()
         Dim played As String() = Run("chime.wav 1")
         Assert.Equal(2, played.Length)
