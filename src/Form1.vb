@@ -77,7 +77,7 @@ Public Class Form1
             End Try
         End If
     End Sub
-    Public Sub wmplayer_playState_(ByVal State As Integer) Handles WMPlayer.PlayStateChange
+    Public Sub WMPlayer_PlayStateChange(ByVal State As Integer) Handles WMPlayer.PlayStateChange
         If WMPlayer.status = "Stopped" Then WMPlayer.close() : Me.Close()
     End Sub
     Public Sub tts_EndStream( _
