@@ -35,8 +35,6 @@ Public Class Extras
 
         ' Selected new item on voices' combo box.
         ' Set the SAPI voice.
-        Dim ovoice As ISpeechObjectToken
-        ovoice = Form1.tts.Voice() 'save old voice just incase
         ' The combo index doubles as the voice index, so the combo must list voices in the same
         ' order as GetVoices returns them.
         Form1.tts.Voice() = Form1.tts.GetVoices().Item(ComboBoxVoices.SelectedIndex)
